@@ -1,0 +1,4 @@
+Partial Class frmDBWindow
+	Inherits System.Windows.Forms.Form
+
+End Class
