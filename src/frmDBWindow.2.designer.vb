@@ -1,4 +1,0 @@
-Partial Class frmDBWindow
-	Inherits System.Windows.Forms.Form
-
-End Class
