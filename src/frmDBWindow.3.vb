@@ -260,8 +260,8 @@ Err_LoadFrom:
 				AddItemToList(" Erstellt einen Bericht in der Entwurfansicht", "", "", "", "", 1)
 				AddItemToList(" Erstellt einen Bericht unter Verwendung des Assistenten", "", "", "", "", 1)
 			Else
-				AddItemToList(" Create Report in Design view", "", "", "", "", 1)
-				AddItemToList(" Create Report by using wizard", "", "", "", "", 1)
+				AddItemToList(" Create report in Design view", "", "", "", "", 1)
+				AddItemToList(" Create report by using wizard", "", "", "", "", 1)
 			End If
 		End If
 
@@ -555,8 +555,8 @@ Err_LoadFrom:
 				AddItemToList(" Erstellt ein Formular in der Entwurfansicht", "", "", "", "", 1)
 				AddItemToList(" Erstellt ein Formular unter Verwendung des Assistenten", "", "", "", "", 1)
 			Else
-				AddItemToList(" Create Form in Design view", "", "", "", "", 1)
-				AddItemToList(" Create Form by using wizard", "", "", "", "", 1)
+				AddItemToList(" Create form in Design view", "", "", "", "", 1)
+				AddItemToList(" Create form by using wizard", "", "", "", "", 1)
 			End If
 		End If
 

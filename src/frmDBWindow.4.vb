@@ -754,7 +754,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
         End If
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         Dim strMsg As String
         Dim strTitle As String

@@ -111,6 +111,8 @@ Partial Public Class frmDBWindow
                         m_app.CommandBars.ExecuteMso("CreateQueryFromWizard")
                     Case " Create stored procedure in designer"
                         m_app.CommandBars.ExecuteMso("CreateStoredProcedure")
+                    Case " Create database diagram in designer"
+                        m_app.CommandBars.ExecuteMso("CreateDiagram")
                     Case " Create table in Design view"
                         m_app.CommandBars.ExecuteMso("CreateTableInDesignView")
                     Case " Create table by entering data"
