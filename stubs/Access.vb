@@ -271,45 +271,27 @@ Namespace Microsoft.Office.Interop.Access
         End Property
     End Class
 
+    ''' <summary>An object as CurrentProject and CurrentData list it; its Properties are DAO's (e.g. Description).</summary>
     Public Class AccessObject
-        Private ReadOnly obj As XElement
+        Inherits DAO.Document
 
         Private Sub New(ByVal obj As XElement)
-            Me.obj = obj
+            MyBase.New(obj)
         End Sub
 
         Friend Shared Function List(ByVal app As Application, ByVal type As AcObjectType) As List(Of AccessObject)
             Return app.Objects(type).Select(Function(e) New AccessObject(e)).ToList()
         End Function
 
-        Public ReadOnly Property Name As String
-            Get
-                Return obj.@name
-            End Get
-        End Property
-
         Public ReadOnly Property FullName As String
             Get
-                Return obj.@name
-            End Get
-        End Property
-
-        Public ReadOnly Property DateCreated As Date
-            Get
-                Return Application.DateOf(obj, "created")
+                Return Name
             End Get
         End Property
 
         Public ReadOnly Property DateModified As Date
             Get
-                Return Application.DateOf(obj, "updated")
-            End Get
-        End Property
-
-        ''' <summary>The object's attributes by name (e.g. Description), as DAO lists them.</summary>
-        Public ReadOnly Property Properties As DAO.Properties
-            Get
-                Return New DAO.Properties(obj)
+                Return LastUpdated
             End Get
         End Property
     End Class

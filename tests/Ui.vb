@@ -34,6 +34,7 @@ Friend Module Ui
                              DeleteSetting(strAppName)
                          Catch ex As ArgumentException
                          End Try
+                         Console()
                          steps()
                      Catch ex As Exception
                          failure = ex
