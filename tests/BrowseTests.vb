@@ -67,6 +67,15 @@ Public Class BrowseTests
                    frm.btnModules.PerformClick()
                    Assert.Equal({"basTools | Modul / Klassenmodul | #9", "clsLogger | Modul / Klassenmodul | #9"}, Ui.Rows(frm))
                    frm.Close()
+                   frm = Ui.OpenWindow("SampleProject.xml")
+                   Assert.Equal("SampleProject: Projekt - SampleProject (Access 2002 - 2003-Dateiformat)", frm.Text)
+                   frm.btnTables.PerformClick()
+                   Assert.Equal(" Erstellt eine Tabelle in der Entwurfsansicht |  | #1", Ui.Rows(frm).First())
+                   frm.btnQuerys.PerformClick()
+                   Assert.Equal({"vwActiveCustomers | Ansicht | #11", "spCleanUp | Gespeicherte Prozedur | #19"}, Ui.Rows(frm).Skip(3).Take(2))
+                   frm.btnDatenbankdiagramme.PerformClick()
+                   Assert.Equal({" Erstellt ein Diagramm unter Verwendung des Designers |  | #1", "Overview | Diagramm | #18"}, Ui.Rows(frm))
+                   frm.Close()
                End Sub)
     End Sub
 
