@@ -111,9 +111,14 @@ Namespace DAO
 
         Public ReadOnly Property Properties As Properties
             Get
-                Return New Properties(obj)
+                Return New Properties(obj, Defaults())
             End Get
         End Property
+
+        ''' <summary>Properties every document of this kind has, for those the file leaves out.</summary>
+        Protected Overridable Function Defaults() As [Property]()
+            Return {}
+        End Function
     End Class
 
     Public Class TableDef
@@ -121,9 +126,12 @@ Namespace DAO
 
         Friend Sub New(ByVal obj As XElement)
             MyBase.New(obj)
-            ' A local table has an empty Connect string.
-            If obj.@connect Is Nothing Then obj.@connect = ""
         End Sub
+
+        ''' <summary>A local table has an empty Connect string.</summary>
+        Protected Overrides Function Defaults() As [Property]()
+            Return {New [Property]("connect", "")}
+        End Function
 
         Public ReadOnly Property Attributes As Integer
             Get
@@ -137,9 +145,12 @@ Namespace DAO
 
         Friend Sub New(ByVal obj As XElement)
             MyBase.New(obj)
-            ' A select query has Type 0.
-            If obj.@type Is Nothing Then obj.@type = "0"
         End Sub
+
+        ''' <summary>A select query has Type 0.</summary>
+        Protected Overrides Function Defaults() As [Property]()
+            Return {New [Property]("type", "0")}
+        End Function
     End Class
 
     Public Class Properties
@@ -151,8 +162,9 @@ Namespace DAO
             Me.items = items.ToList()
         End Sub
 
-        Friend Sub New(ByVal obj As XElement)
-            Me.New(obj.Attributes().Select(Function(a) New [Property](a.Name.LocalName, a.Value)))
+        ''' <summary>The element's attributes, then each default whose name the element lacks.</summary>
+        Friend Sub New(ByVal obj As XElement, ByVal defaults As [Property]())
+            Me.New(obj.Attributes().Select(Function(a) New [Property](a.Name.LocalName, a.Value)).Concat(defaults.Where(Function(d) obj.Attribute(d.Name) Is Nothing)))
         End Sub
 
         Default Public ReadOnly Property Item(ByVal Name As String) As [Property]
