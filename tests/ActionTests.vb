@@ -1,4 +1,4 @@
-' J6-J11, J13: the selected object handed to Access, and the Options dialog; and the branches they rest on:
+' J6-J11, J13, J16: the selected object handed to Access, and the Options dialog; and the branches they rest on:
 ' the group-to-object-type mapping, the project's query kinds, the create rows, delete only after Yes.
 Imports AccDBWindow2010
 
@@ -10,7 +10,7 @@ Public Class ActionTests
     End Function
 
     Private Shared Sub Click(ByVal target As Control, ByVal handler As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
     End Sub
 
     ''' <summary>For each case: a new window, the group, the object selected, then what the test presses.</summary>
@@ -287,6 +287,28 @@ Public Class ActionTests
                    Ui.Choose(frm, "Customers")
                    frm.btnOeffnen.PerformClick()
                    Assert.False(frm.IsDisposed)
+                   frm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsLinksGoToTheShellAndCloseTheDialog()
+        Ui.Run(Sub()
+                   SaveSetting(strAppName, "Options", "ShowAccessItems", "0")
+                   Dim frm = Ui.OpenWindow()
+                   Dim closedByLink = False
+                   Ui.Answer(Sub(box)
+                                 Dim options = CType(box, Options)
+                                 options.chkAccessItems.Checked = True
+                                 Dim closing As FormClosingEventHandler = Sub(sender, e) closedByLink = True
+                                 AddHandler options.FormClosing, closing
+                                 Click(options.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(options.LinkLabel2.Links(0)))
+                                 RemoveHandler options.FormClosing, closing
+                                 options.Close()
+                             End Sub)
+                   frm.btnOptionen.PerformClick()
+                   Assert.True(closedByLink)
+                   Assert.Equal("0", GetSetting(strAppName, "Options", "ShowAccessItems"))
                    frm.Close()
                End Sub)
     End Sub

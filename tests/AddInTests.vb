@@ -18,13 +18,29 @@ Public Class AddInTests
     End Sub
 
     <Fact>
-    Public Sub OpensTheWindowThatALaterClickLooksFor()
+    Public Sub TheButtonOpensTheWindowLabelledFromTheLanguageTable()
         Ui.Run(Sub()
                    Dim frm = Ui.OpenWindow()
                    Assert.True(frm.Visible)
-                   Assert.Same(frm, frmSave)
                    Assert.Equal("Sample : Database (Access 2007)", strFrmCaption)
                    Assert.Equal(strFrmCaption, frm.Text)
+                   Assert.Equal({"Objects", "Tables", "Queries", "Forms"}, {frm.GroupBox1.Text, frm.btnTables.Text, frm.btnQuerys.Text, frm.btnForms.Text})
+                   Assert.Equal("Refresh the database window", frm.ToolTip1.GetToolTip(frm.btnRefresh))
+                   Dim captions As New List(Of String)
+                   Ui.Answer(Sub(box)
+                                 Dim options = CType(box, Options)
+                                 captions.AddRange({options.Text, options.Cancel_Button.Text})
+                                 options.op3.Checked = True
+                                 captions.AddRange({options.Text, options.Cancel_Button.Text})
+                                 options.Cancel_Button.PerformClick()
+                             End Sub)
+                   frm.btnOptionen.PerformClick()
+                   Assert.Equal({"Options", "Cancel", "Optionen", "Abbrechen"}, captions)
+                   frm.Close()
+                   SaveSetting(strAppName, "Options", "Language", "1")
+                   frm = Ui.OpenWindow("SampleProject.xml")
+                   Assert.Equal({"Tabellen", "Datenbankdiagramme"}, {frm.btnTables.Text, frm.btnDatenbankdiagramme.Text})
+                   Assert.Equal("Datenbankfenster aktualisieren", frm.ToolTip1.GetToolTip(frm.btnRefresh))
                    frm.Close()
                End Sub)
     End Sub

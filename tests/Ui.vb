@@ -75,14 +75,29 @@ Friend Module Ui
         Return condition()
     End Function
 
-    ''' <summary>Opens the database window as Connect.Button_OnClick does once the labels are read.</summary>
+    ''' <summary>
+    ''' Opens the database window through the host's ribbon button, as in a new Access session (no window
+    ''' caption yet); an error that the host shows in a message box fails the test instead.
+    ''' </summary>
     Friend Function OpenWindow(Optional ByVal sample As String = "Sample.xml") As frmDBWindow
-        Host(sample)
-        Dim frm As New frmDBWindow
-        frm.Show()
-        frmSave = frm
+        Dim button = CType(Host(sample).Controls.Find("DBWindows", True).Single(), Button)
+        strFrmCaption = ""
+        Dim previous = frmSave
+        Dim shown As String = Nothing
+        Dim guard As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler guard.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
+                                       shown = box.Text
+                                       box.Close()
+                                   Next
+                               End Sub
+        guard.Start()
+        button.PerformClick()
+        guard.Dispose()
         Application.DoEvents()
-        Return frm
+        Assert.True(shown Is Nothing, "The button showed an error in " & shown)
+        Assert.NotSame(previous, frmSave)
+        Return CType(frmSave, frmDBWindow)
     End Function
 
     ''' <summary>What the stand-in Access prints from here on.</summary>
