@@ -76,7 +76,7 @@ Module basGeneral
         End With
 
         If Not rs Is Nothing Then
-            If rs.RecordCount = 0 Then
+            If rs.EOF Then
                 IsADPSytemTable = False
             ElseIf rs.Fields("name").Value.ToString = "dtproperties" Then
                 IsADPSytemTable = True
@@ -137,7 +137,7 @@ Err_IsADPSytemTable:
         End With
 
         If Not rs Is Nothing Then
-            If rs.RecordCount = 0 Then
+            If rs.EOF Then
                 GetQueryArt = 0
             Else
                 rs.MoveFirst()

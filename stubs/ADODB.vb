@@ -101,9 +101,10 @@ Namespace ADODB
         Friend ReadOnly Rows As New List(Of Dictionary(Of String, Object))
         Private position As Integer
 
-        Public ReadOnly Property RecordCount As Integer
+        ''' <summary>True past the last row, or at once when the command returned none.</summary>
+        Public ReadOnly Property EOF As Boolean
             Get
-                Return Rows.Count
+                Return position >= Rows.Count
             End Get
         End Property
 

@@ -124,9 +124,15 @@ Public Class BrowseTests
     Public Sub GetQueryArtClassifiesServerObjects()
         Ui.Run(Sub()
                    Ui.Host("SampleProject.xml")
-                   Assert.Equal({6, 1, 2, 3, 4, 5, 0}, {"Customers", "sysobjects", "vwActiveCustomers", "spCleanUp", "fnOrderTotal", "fnOrdersByCustomer", "Nothing"}.Select(Function(n) GetQueryArt(n)))
-                   Assert.True(IsADPSytemTable("sysobjects"))
-                   Assert.False(IsADPSytemTable("dtproperties"))
+                   ' A name that the server does not have gives 0 and False, with no message.
+                   Dim arts As Integer() = Nothing
+                   Dim system As Boolean() = Nothing
+                   Assert.Null(Ui.Shown(Sub()
+                                            arts = {"Customers", "sysobjects", "vwActiveCustomers", "spCleanUp", "fnOrderTotal", "fnOrdersByCustomer", "Nothing"}.Select(Function(n) GetQueryArt(n)).ToArray()
+                                            system = {IsADPSytemTable("sysobjects"), IsADPSytemTable("dtproperties")}
+                                        End Sub))
+                   Assert.Equal({6, 1, 2, 3, 4, 5, 0}, arts)
+                   Assert.Equal({True, False}, system)
                    Assert.True(CheckADP())
                    Ui.Host()
                    Assert.False(CheckADP())

@@ -83,21 +83,27 @@ Friend Module Ui
         Dim button = CType(Host(sample).Controls.Find("DBWindows", True).Single(), Button)
         strFrmCaption = ""
         Dim previous = frmSave
-        Dim shown As String = Nothing
-        Dim guard As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler guard.Tick, Sub()
-                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
-                                       shown = box.Text
-                                       box.Close()
-                                   Next
-                               End Sub
-        guard.Start()
-        button.PerformClick()
-        guard.Dispose()
+        Dim shown = Ui.Shown(Sub() button.PerformClick())
         Application.DoEvents()
         Assert.True(shown Is Nothing, "The button showed an error in " & shown)
         Assert.NotSame(previous, frmSave)
         Return CType(frmSave, frmDBWindow)
+    End Function
+
+    ''' <summary>Runs the steps and closes any modal box they show, which would wait for a click; returns its title, or Nothing.</summary>
+    Friend Function Shown(ByVal steps As Action) As String
+        Dim title As String = Nothing
+        Dim guard As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler guard.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
+                                       title = box.Text
+                                       box.Close()
+                                   Next
+                               End Sub
+        guard.Start()
+        steps()
+        guard.Dispose()
+        Return title
     End Function
 
     ''' <summary>What the stand-in Access prints from here on.</summary>
