@@ -508,10 +508,19 @@ Partial Public Class frmDBWindow
         Try
 
             ' Diagrams are passed as acDiagram explicitly because the minus-one offset would turn
-            ' 8 into acServerView.
+            ' 8 into acServerView; a project's queries go by their kind, as in Copy.
             If intObjSelect = 8 Then
                 m_app.DoCmd.SelectObject(Access.AcObjectType.acDiagram, strSelItem, True)
 
+            ElseIf intObjSelect = 2 And bolADP Then
+                Select Case GetQueryArt(strSelItem)
+                    Case 3
+                        m_app.DoCmd.SelectObject(Access.AcObjectType.acStoredProcedure, strSelItem, True)
+                    Case 4, 5
+                        m_app.DoCmd.SelectObject(Access.AcObjectType.acFunction, strSelItem, True)
+                    Case Else
+                        m_app.DoCmd.SelectObject(Access.AcObjectType.acServerView, strSelItem, True)
+                End Select
             Else
                 Dim Objekt As Access.AcObjectType
                 Objekt = intObjSelect - 1

@@ -82,6 +82,11 @@ Public Class ActionTests
                    Assert.Equal({"OpenView vwActiveCustomers acViewNormal", "OpenStoredProcedure spCleanUp acViewNormal",
                                  "OpenFunction fnOrderTotal acViewNormal", "OpenFunction fnOrdersByCustomer acViewNormal"}, Lines(log))
 
+                   Ui.Choose(frm, "spCleanUp")
+                   frm.AusschneidenToolStripMenuItem.PerformClick()
+                   Assert.Equal({"SelectObject spCleanUp acStoredProcedure", "ExecuteMso Cut"}, Lines(log))
+                   Assert.DoesNotContain("spCleanUp", Ui.Names(frm))
+
                    Ui.Choose(frm, "vwActiveCustomers")
                    Ui.Answer(Sub(box) box.DialogResult = DialogResult.Yes)
                    frm.btnDelete.PerformClick()
