@@ -185,6 +185,9 @@ Public Class Connect
     End Sub
 
     Public Sub OnDisconnection(ByVal RemoveMode As Extensibility.ext_DisconnectMode, ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnDisconnection
+        If Not (m_ribbonValidator Is Nothing) Then
+            m_ribbonValidator.Dispose()
+        End If
     End Sub
 
     ''' <summary>

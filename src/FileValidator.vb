@@ -20,7 +20,7 @@ Public Class FileValidator
     'begin the delay load process -
     Public Sub BeginDelayInvalidate(ByRef app As Access.Application, _
                                         ByVal ribbon As Office.Core.IRibbonUI)
-        ' m_app is never cleared, so only the first call initialises and every later call throws.
+        ' Dispose clears m_app, so a call while another validator still runs throws.
         If Not fInitialized() Then
             m_app = app
             m_ribbon = ribbon
@@ -40,11 +40,12 @@ Public Class FileValidator
     End Sub
 
     ''' <summary>
-    ''' Only stops the timer. The shared references stay set.
+    ''' Stops the timer and clears the application, so that a new validator can begin.
     ''' </summary>
     Public Sub Dispose()
         'stop the timer
         m_tmr.Stop()
+        m_app = Nothing
     End Sub
 
     ''' <summary>

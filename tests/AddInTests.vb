@@ -61,11 +61,7 @@ Public Class AddInTests
     Public Sub ShuttingTheHostDownClosesTheWindow()
         Ui.Run(Sub()
                    Dim frm = Ui.OpenWindow()
-                   Dim host = Ui.Host()
-                   Dim keepHost As FormClosingEventHandler = Sub(sender, e) e.Cancel = True
-                   AddHandler host.FormClosing, keepHost
-                   host.Close()
-                   RemoveHandler host.FormClosing, keepHost
+                   Ui.Host().Close()
                    Assert.True(frm.IsDisposed)
                End Sub)
     End Sub

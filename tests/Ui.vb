@@ -46,14 +46,18 @@ Friend Module Ui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
-    ''' <summary>The host with the sample file open, the add-in connected and the file watcher settled on it.</summary>
+    ''' <summary>
+    ''' The host with the sample file open, the add-in connected and the file watcher settled on it; a new
+    ''' host once the last one has closed.
+    ''' </summary>
     Friend Function Host(Optional ByVal sample As String = "Sample.xml") As AccessHost.Host
         Dim file = Path.GetFullPath(Path.Combine(Samples, sample))
         Dim invalidated = False
         Dim watch As Microsoft.Office.Core.RibbonUI.InvalidatedEventHandler = Sub(id) invalidated = invalidated OrElse id Is Nothing
-        Dim switched = started Is Nothing OrElse started.App.CurrentProject.FullName <> file
-        If started Is Nothing Then
-            started = New AccessHost.Host(file)
+        Dim switched = started Is Nothing OrElse started.IsDisposed OrElse started.App.CurrentProject.FullName <> file
+        If started Is Nothing OrElse started.IsDisposed Then
+            Dim shown = Ui.Shown(Sub() started = New AccessHost.Host(file))
+            Assert.True(shown Is Nothing, "The host showed an error in " & shown)
             started.Show()
         Else
             ' Opened again even when it is the same file, so that each test starts from the file as it is.
