@@ -40,7 +40,7 @@ Partial Public Class frmDBWindow
 		Dim art As String
 
 		' Error 3270 is DAO's "property not found". The handler below blanks the description and
-		' resumes after the failing statement. Any other error ends the fill with only the rows
+		' resumes after the failing statement. Any other error is shown and ends the fill with only the rows
 		' already added.
 		On Error GoTo Err_LoadFrom
 
@@ -164,6 +164,9 @@ Err_LoadFrom:
 			Case 3270
 				desc = ""
 				Resume Next
+
+			Case Else
+				MsgBox(Err.Description, MsgBoxStyle.Information)
 
 		End Select
 
@@ -446,6 +449,9 @@ Err_LoadFrom:
 				desc = ""
 				Resume Next
 
+			Case Else
+				MsgBox(Err.Description, MsgBoxStyle.Information)
+
 		End Select
 
 	End Sub
@@ -538,6 +544,9 @@ Err_LoadFrom:
 			Case 3270
 				desc = ""
 				Resume Next
+
+			Case Else
+				MsgBox(Err.Description, MsgBoxStyle.Information)
 
 		End Select
 
@@ -680,6 +689,9 @@ Err_LoadFrom:
 			Case 3270
 				desc = ""
 				Resume Next
+
+			Case Else
+				MsgBox(Err.Description, MsgBoxStyle.Information)
 
 		End Select
 

@@ -110,7 +110,7 @@ ExitP:
         Exit Sub
 
 ' On error 3270 the description is blanked and Resume Next continues after the failing statement,
-' so the macro is still listed; any other error leaves through ExitP with the list only partly
+' so the macro is still listed; any other error is shown and leaves through ExitP with the list only partly
 ' filled.
 ERR_FillMakrosMdb: Select Case Err.Number
             Case 3270
@@ -118,7 +118,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 strDescription = ""
                 Resume Next
             Case Else
-
+                MsgBox(Err.Description, MsgBoxStyle.Information)
         End Select
         GoTo ExitP
 
@@ -771,7 +771,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
 
 
             If MsgBox(strMsg, vbYesNo + vbQuestion, strTitle) = vbYes Then
-                ' If DeleteObject throws, strSelItem keeps the name and no message is shown;
+                ' If DeleteObject throws, strSelItem keeps the name and the error is shown;
                 ' HandleSelectObject below runs whether or not the delete succeeded.
                 Try
                     Dim intType As AcObjectType
@@ -782,7 +782,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     m_app.DoCmd.DeleteObject(intType, strSelItem)
                     strSelItem = ""
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
                 End Try
                 HandleSelectObject()
             End If
