@@ -547,12 +547,12 @@ Partial Public Class frmDBWindow
                 Me.TopMost = False
             End If
             m_app.CommandBars.ExecuteMso("Paste")
-            If (bolTopMost) Then
-                Me.TopMost = True
-            End If
         Catch ex As Exception
 
         End Try
+        If (bolTopMost) Then
+            Me.TopMost = True
+        End If
         Me.HandleSelectObject()
     End Sub
 
