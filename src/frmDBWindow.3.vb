@@ -40,8 +40,8 @@ Partial Public Class frmDBWindow
 		Dim art As String
 
 		' Error 3270 is DAO's "property not found". The handler below blanks the description and
-		' resumes after the failing statement. Any other error is shown and ends the fill with only the rows
-		' already added.
+		' resumes after the failing statement. Any other error is shown and ends the fill with
+		' only the rows already added.
 		On Error GoTo Err_LoadFrom
 
 		db = CType(m_app.CurrentDb, DAO.Database)

@@ -110,8 +110,8 @@ ExitP:
         Exit Sub
 
 ' On error 3270 the description is blanked and Resume Next continues after the failing statement,
-' so the macro is still listed; any other error is shown and leaves through ExitP with the list only partly
-' filled.
+' so the macro is still listed; any other error is shown and leaves through ExitP with the list
+' only partly filled.
 ERR_FillMakrosMdb: Select Case Err.Number
             Case 3270
 
