@@ -172,7 +172,7 @@ Partial Public Class frmDBWindow
         Me.DesignAccObject()
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOeffnen.Click
+    Private Sub btnOeffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOeffnen.Click
         Me.OpenAccObject()
     End Sub
 

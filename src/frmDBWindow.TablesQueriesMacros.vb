@@ -818,14 +818,11 @@ ERR_FillMakrosMdb: Select Case Err.Number
         btnEntwurf.FlatAppearance.BorderSize = 1
     End Sub
 
-    ''' <summary>
-    ''' Despite the name, these two handlers belong to btnOeffnen.
-    ''' </summary>
-    Private Sub Button3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOeffnen.MouseLeave
+    Private Sub btnOeffnen_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOeffnen.MouseLeave
         btnOeffnen.FlatAppearance.BorderSize = 0
     End Sub
 
-    Private Sub Button3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOeffnen.MouseMove
+    Private Sub btnOeffnen_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnOeffnen.MouseMove
         btnOeffnen.FlatAppearance.BorderSize = 1
     End Sub
 #End Region
