@@ -23,9 +23,9 @@ Partial Public Class frmDBWindow
             Case 1 'Tabelle
                     ÖffnenToolStripMenuItem.Visible = True
                     EntwurfsansichtToolStripMenuItem.Visible = True
-                    ' ADP tables get TriggerToolStripMenutem1 and a disabled Properties entry.
+                    ' ADP tables get TriggerToolStripMenuItem and a disabled Properties entry.
                     If bolADP = True Then
-                        TriggerToolStripMenutem1.Visible = True
+                        TriggerToolStripMenuItem.Visible = True
                         EigenschaftenToolStripMenuItem.Enabled = False
                     End If
                     DruckenToolStripMenuItem.Visible = True

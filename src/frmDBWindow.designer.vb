@@ -60,7 +60,7 @@ Partial Class frmDBWindow
     Friend WithEvents EinfuegenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnDatenbankdiagramme As System.Windows.Forms.Button
-    Friend WithEvents TriggerToolStripMenutem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TriggerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnOptionen As System.Windows.Forms.Button
     Friend WithEvents btnRefresh As System.Windows.Forms.Button
     Friend WithEvents ListView1 As System.Windows.Forms.ListView

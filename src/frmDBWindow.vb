@@ -27,7 +27,7 @@ Partial Public Class frmDBWindow
         Me.ÖffnenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AusfToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.EntwurfsansichtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TriggerToolStripMenutem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TriggerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DruckenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.WebseitenvorschauToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SeitenansichtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -302,7 +302,7 @@ Partial Public Class frmDBWindow
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ÖffnenToolStripMenuItem, Me.AusfToolStripMenuItem1, Me.EntwurfsansichtToolStripMenuItem, Me.TriggerToolStripMenutem1, Me.DruckenToolStripMenuItem, Me.WebseitenvorschauToolStripMenuItem, Me.SeitenansichtToolStripMenuItem, Me.ToolStripSeparator1, Me.AusschneidenToolStripMenuItem, Me.KopierenToolStripMenuItem, Me.ToolStripSeparator2, Me.SpeichernunterToolStripMenuItem, Me.LöschenToolStripMenuItem, Me.UmbenennenToolStripMenuItem, Me.ToolStripSeparator3, Me.EigenschaftenToolStripMenuItem, Me.ToolStripSeparator4, Me.AnsichtToolStripMenuItem, Me.ToolStripSeparator5, Me.EinfuegenToolStripMenuItem, Me.ToolStripSeparator6, Me.VisualBasicToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ÖffnenToolStripMenuItem, Me.AusfToolStripMenuItem1, Me.EntwurfsansichtToolStripMenuItem, Me.TriggerToolStripMenuItem, Me.DruckenToolStripMenuItem, Me.WebseitenvorschauToolStripMenuItem, Me.SeitenansichtToolStripMenuItem, Me.ToolStripSeparator1, Me.AusschneidenToolStripMenuItem, Me.KopierenToolStripMenuItem, Me.ToolStripSeparator2, Me.SpeichernunterToolStripMenuItem, Me.LöschenToolStripMenuItem, Me.UmbenennenToolStripMenuItem, Me.ToolStripSeparator3, Me.EigenschaftenToolStripMenuItem, Me.ToolStripSeparator4, Me.AnsichtToolStripMenuItem, Me.ToolStripSeparator5, Me.EinfuegenToolStripMenuItem, Me.ToolStripSeparator6, Me.VisualBasicToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         Me.ContextMenuStrip1.Size = New System.Drawing.Size(178, 392)
         '
@@ -327,12 +327,12 @@ Partial Public Class frmDBWindow
         Me.EntwurfsansichtToolStripMenuItem.Size = New System.Drawing.Size(177, 22)
         Me.EntwurfsansichtToolStripMenuItem.Text = "Ent&wurfsansicht"
         '
-        'TriggerToolStripMenutem1
+        'TriggerToolStripMenuItem
         '
-        Me.TriggerToolStripMenutem1.Image = My.Resources.Resources.Trigger
-        Me.TriggerToolStripMenutem1.Name = "TriggerToolStripMenutem1"
-        Me.TriggerToolStripMenutem1.Size = New System.Drawing.Size(177, 22)
-        Me.TriggerToolStripMenutem1.Text = "&Trigger"
+        Me.TriggerToolStripMenuItem.Image = My.Resources.Resources.Trigger
+        Me.TriggerToolStripMenuItem.Name = "TriggerToolStripMenuItem"
+        Me.TriggerToolStripMenuItem.Size = New System.Drawing.Size(177, 22)
+        Me.TriggerToolStripMenuItem.Text = "&Trigger"
         '
         'DruckenToolStripMenuItem
         '

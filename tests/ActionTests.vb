@@ -214,7 +214,7 @@ Public Class ActionTests
 
                    frm = Ui.OpenWindow("SampleProject.xml")
                    Ui.Choose(frm, "Customers")
-                   frm.TriggerToolStripMenutem1.PerformClick()
+                   frm.TriggerToolStripMenuItem.PerformClick()
                    Assert.Equal({"SelectObject Customers acTable", "RunCommand 384"}, Lines(log))
                    frm.Close()
                End Sub)
@@ -230,7 +230,7 @@ Public Class ActionTests
                    frm.ContextMenuStrip1.Close()
                    Ui.Choose(frm, "Customers")
                    frm.ContextMenuStrip1.Show(frm.ListView1, 5, 5)
-                   Assert.Contains("TriggerToolStripMenutem1", offered())
+                   Assert.Contains("Trigger", offered())
                    Assert.DoesNotContain("Eigenschaften", offered())
                    frm.ContextMenuStrip1.Close()
                    frm.btnScripts.PerformClick()
