@@ -48,8 +48,8 @@ Module basGeneral
     ''' Returns True when a row comes back and False when none does. After an error it shows the
     ''' message and returns the default False.
     ''' </summary>
-    Public Function IsADPSytemTable(ByVal strTbl As String) As Boolean
-        On Error GoTo Err_IsADPSytemTable
+    Public Function IsADPSystemTable(ByVal strTbl As String) As Boolean
+        On Error GoTo Err_IsADPSystemTable
 
         Dim cmd As New ADODB.Command
         Dim rs As ADODB.Recordset
@@ -77,25 +77,25 @@ Module basGeneral
 
         If Not rs Is Nothing Then
             If rs.EOF Then
-                IsADPSytemTable = False
+                IsADPSystemTable = False
             ElseIf rs.Fields("name").Value.ToString = "dtproperties" Then
-                IsADPSytemTable = True
+                IsADPSystemTable = True
             Else
-                IsADPSytemTable = True
+                IsADPSystemTable = True
             End If
         End If
 
 ' Reached both on success and after an error. Resume Next keeps the release of the references from
 ' raising a second error.
-Exit_IsADPSytemTable:
+Exit_IsADPSystemTable:
         On Error Resume Next
         rs = Nothing
         cmd = Nothing
         Exit Function
 
-Err_IsADPSytemTable:
+Err_IsADPSystemTable:
         MsgBox(Err.Description, MsgBoxStyle.Information)
-        Resume Exit_IsADPSytemTable
+        Resume Exit_IsADPSystemTable
     End Function
 
     ''' <summary>

@@ -490,7 +490,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
             ' ~TMP filter applies only when system tables are shown.
             If Not CBool(blSysTable) Then
 
-                If IsADPSytemTable(acCurrent.FullName) = False Then
+                If IsADPSystemTable(acCurrent.FullName) = False Then
                     If acCurrent.FullName = "dtproperties" Then
                         strFullName = ""
                     Else

@@ -129,7 +129,7 @@ Public Class BrowseTests
                    Dim system As Boolean() = Nothing
                    Assert.Null(Ui.Shown(Sub()
                                             arts = {"Customers", "sysobjects", "vwActiveCustomers", "spCleanUp", "fnOrderTotal", "fnOrdersByCustomer", "Nothing"}.Select(Function(n) GetQueryArt(n)).ToArray()
-                                            system = {IsADPSytemTable("sysobjects"), IsADPSytemTable("dtproperties")}
+                                            system = {IsADPSystemTable("sysobjects"), IsADPSystemTable("dtproperties")}
                                         End Sub))
                    Assert.Equal({6, 1, 2, 3, 4, 5, 0}, arts)
                    Assert.Equal({True, False}, system)
