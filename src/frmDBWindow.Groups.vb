@@ -68,10 +68,10 @@ Partial Public Class frmDBWindow
         Dim strdbName As String
         Dim strOhnePunkt As String
         Dim strExtFormat As String
-        Dim strVersion As Integer
+        Dim intVersion As Integer
         If Not bolADP Then
 
-            strVersion = GetCreatedVersion()
+            intVersion = GetCreatedVersion()
 
             ' Dir returns only the file name part of the full path held by CurrentDb.Name.
             strdbName = Dir(m_app.CurrentDb.Name)
@@ -82,7 +82,7 @@ Partial Public Class frmDBWindow
 
             ' Only the created-version values 8, 9, 10 and 12 get a format label. Any other value
             ' leaves the title empty.
-            Select Case strVersion
+            Select Case intVersion
                 Case 8
                     If bolLanguage Then
                         strExtFormat = strOhnePunkt & " : Datenbank (Access 97-Dateiformat)"
@@ -560,7 +560,7 @@ Partial Public Class frmDBWindow
         Dim strObjName As String
         Dim strDescription As String
         Dim intObjCount As Integer
-        Dim intObjType As Integer
+        Dim intDoc As Integer
 
         Dim objCon As DAO.Container
         Dim objDB As DAO.Database
@@ -569,12 +569,12 @@ Partial Public Class frmDBWindow
         objCon = objDB.Containers(strContainer)
         intObjCount = objCon.Documents.Count - 1
 
-        For intObjType = 0 To objCon.Documents.Count - 1
+        For intDoc = 0 To objCon.Documents.Count - 1
 
             Try
                 ' Documents that have no Description property throw when it is read. They are
                 ' listed with an empty description.
-                strDescription = objCon.Documents(intObjType).Properties("Description").Value
+                strDescription = objCon.Documents(intDoc).Properties("Description").Value
 
             Catch ex As Exception
                 strDescription = ""
@@ -582,8 +582,8 @@ Partial Public Class frmDBWindow
 
             ' Names starting with "~TMP" are left out. Such a document gets an empty name and is
             ' skipped by the check below, so the loop index still covers every document.
-            If Strings.Left(objCon.Documents(intObjType).Name, 4) <> "~TMP" Then
-                strObjName = objCon.Documents(intObjType).Name
+            If Strings.Left(objCon.Documents(intDoc).Name, 4) <> "~TMP" Then
+                strObjName = objCon.Documents(intDoc).Name
             Else
                 strObjName = ""
             End If
@@ -594,9 +594,9 @@ Partial Public Class frmDBWindow
                     ' format below, "/" is a .NET date-separator placeholder, so the current
                     ' culture decides which character is shown. H is 24-hour time without a
                     ' leading zero.
-                    AddItemToList(strObjName, Format(objCon.Documents(intObjType).LastUpdated, "yyyy.MM.dd H:mm:ss"), Format(objCon.Documents(intObjType).DateCreated, "yyyy.MM.dd H:mm:ss"), strStandardTemp, strDescription, intImage)
+                    AddItemToList(strObjName, Format(objCon.Documents(intDoc).LastUpdated, "yyyy.MM.dd H:mm:ss"), Format(objCon.Documents(intDoc).DateCreated, "yyyy.MM.dd H:mm:ss"), strStandardTemp, strDescription, intImage)
                 Else
-                    AddItemToList(strObjName, Format(objCon.Documents(intObjType).LastUpdated, "yyyy/MM/dd H:mm:ss"), Format(objCon.Documents(intObjType).DateCreated, "yyyy/MM/dd H:mm:ss"), strStandardTemp, strDescription, intImage)
+                    AddItemToList(strObjName, Format(objCon.Documents(intDoc).LastUpdated, "yyyy/MM/dd H:mm:ss"), Format(objCon.Documents(intDoc).DateCreated, "yyyy/MM/dd H:mm:ss"), strStandardTemp, strDescription, intImage)
                 End If
 
             End If

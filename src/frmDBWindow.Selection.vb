@@ -8,13 +8,13 @@ Partial Public Class frmDBWindow
     Inherits System.Windows.Forms.Form
 
     Private Sub ListView1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
-        Dim nMax As Integer
-        Dim xMax As Integer
+        Dim nSelCount As Integer
+        Dim nSelIndex As Integer
         Dim bCheck As Boolean = False
-        nMax = ListView1.SelectedIndices.Count
+        nSelCount = ListView1.SelectedIndices.Count
         ' With nothing selected, Design and Delete are off, and New and Open follow the object
         ' type as in the other branches.
-        If nMax <= 0 Then
+        If nSelCount <= 0 Then
             strSelItem = ""
             btnEntwurf.Enabled = False
             ' Type 7 never allows New, and type 6 never allows Open, whatever is selected.
@@ -33,9 +33,9 @@ Partial Public Class frmDBWindow
             Exit Sub
         End If
         ' Only the first selected item is used, even when several are selected.
-        xMax = ListView1.SelectedIndices.Item(0)
-        If xMax >= 0 Then
-            strSelItem = ListView1.Items(xMax).Text
+        nSelIndex = ListView1.SelectedIndices.Item(0)
+        If nSelIndex >= 0 Then
+            strSelItem = ListView1.Items(nSelIndex).Text
             ' Entries whose text starts with a space and then "Erstellt", "Create " or
             ' "Bearbeitet" are create shortcuts rather than objects. Mid is 1-based, so position 2
             ' skips the space: Mid(" Erstellt eine Tabelle...", 2, 8) gives "Erstellt".

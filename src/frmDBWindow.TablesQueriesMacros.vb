@@ -15,26 +15,26 @@ Partial Public Class frmDBWindow
     ''' </summary>
     Private Sub FillMakrosMdb()
         On Error GoTo ERR_FillMakrosMdb
-        Dim addLen As Integer
-        Dim tdf As DAO.Container
+        Dim intImage As Integer
+        Dim objCon As DAO.Container
         Dim col As ColumnHeader
 
         Dim dbCurrent As DAO.Database
 
         dbCurrent = m_app.CurrentDb
-        tdf = dbCurrent.Containers("Scripts")
+        objCon = dbCurrent.Containers("Scripts")
 
         Dim intAnzMacros As Integer
         ' Count - 1 is the highest index, so ReDim below gives exactly one slot per document in
         ' the Scripts container.
-        intAnzMacros = tdf.Documents.Count - 1
+        intAnzMacros = objCon.Documents.Count - 1
         Dim intAct As Integer
         Dim strMacs() As String
 
         ReDim strMacs(intAnzMacros)
 
         intAct = 0
-        addLen = 8
+        intImage = 8
         Dim MacItem As AccessObject
         Dim strFullName As String
         Dim strDescription As String
@@ -72,25 +72,25 @@ Partial Public Class frmDBWindow
 
                 ' The description is read by name from the Scripts container, so the sorted names
                 ' must match its document names.
-                strDescription = tdf.Documents(strMacs(intAct)).Properties("Description").Value
+                strDescription = objCon.Documents(strMacs(intAct)).Properties("Description").Value
 
 
                 If bolLanguage = True Then
 
                     AddItemToList(strMacs(intAct), _
-                    Format(tdf.Documents(strMacs(intAct)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
-                    Format(tdf.Documents(strMacs(intAct)).DateCreated, "yyyy.MM.dd H:mm:ss"), _
+                    Format(objCon.Documents(strMacs(intAct)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
+                    Format(objCon.Documents(strMacs(intAct)).DateCreated, "yyyy.MM.dd H:mm:ss"), _
                      strItem, _
                     strDescription, _
-                    addLen)
+                    intImage)
                 Else
 
                     AddItemToList(strMacs(intAct), _
-                    Format(tdf.Documents(strMacs(intAct)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
-                    Format(tdf.Documents(strMacs(intAct)).DateCreated, "yyyy/MM/dd H:mm:ss"), _
+                    Format(objCon.Documents(strMacs(intAct)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
+                    Format(objCon.Documents(strMacs(intAct)).DateCreated, "yyyy/MM/dd H:mm:ss"), _
                      strItem, _
                     strDescription, _
-                    addLen)
+                    intImage)
                 End If
 
 
@@ -129,10 +129,10 @@ ERR_FillMakrosMdb: Select Case Err.Number
     ''' description becomes "" through the Catch.
     ''' </summary>
     Private Sub FillMakros()
-        Dim addLen As Integer
+        Dim intImage As Integer
         Dim col As ColumnHeader
 
-        addLen = 8
+        intImage = 8
         Dim MacItem As AccessObject
         Dim strFullName As String
         Dim strDescription As String
@@ -166,7 +166,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     Format(MacItem.DateCreated, "yyyy.MM.dd H:mm:ss"), _
                      strItem, _
                     strDescription, _
-                    addLen)
+                    intImage)
                 Else
 
                     AddItemToList(strFullName, _
@@ -174,7 +174,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     Format(MacItem.DateCreated, "yyyy/MM/dd H:mm:ss"), _
                      strItem, _
                     strDescription, _
-                    addLen)
+                    intImage)
                 End If
 
             End If
@@ -215,7 +215,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
 
         Dim acCurrent As AccessObject
         Dim colItem As ColumnHeader
-        Dim addLen As Integer
+        Dim intImage As Integer
         Dim lngArt As Long
         Dim strType As String
 
@@ -247,26 +247,26 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 Select Case lngArt
                     Case 1
                         strType = "Ansicht"
-                        addLen = 11
+                        intImage = 11
                     Case 2
                         strType = "Ansicht"
-                        addLen = 11
+                        intImage = 11
                     Case 3
                         strType = "Gespeicherte Prozedur"
-                        addLen = 19
+                        intImage = 19
                     Case 4
                         strType = "Gespeicherte Prozedur"
-                        addLen = 19
+                        intImage = 19
                     Case 5
                         strType = "Gespeicherte Prozedur"
-                        addLen = 19
+                        intImage = 19
                     Case 6
                         strType = "Ansicht"
-                        addLen = 11
+                        intImage = 11
 
                     Case Else
                         strType = "Ansicht"
-                        addLen = 11
+                        intImage = 11
 
                 End Select
 
@@ -276,29 +276,29 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 Select Case lngArt
                     Case 1
                         strType = "View"
-                        addLen = 11
+                        intImage = 11
 
                     Case 2
                         strType = "View"
-                        addLen = 11
+                        intImage = 11
 
                     Case 3
                         strType = "Stored Procedure"
-                        addLen = 19
+                        intImage = 19
                     Case 4
                         strType = "Stored Procedure"
-                        addLen = 19
+                        intImage = 19
                     Case 5
                         strType = "Stored Procedure"
-                        addLen = 19
+                        intImage = 19
 
                     Case 6
                         strType = "View"
-                        addLen = 11
+                        intImage = 11
 
                     Case Else
                         strType = "View"
-                        addLen = 11
+                        intImage = 11
 
                 End Select
 
@@ -318,7 +318,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                              "", _
                               strType, _
                              "", _
-                             addLen)
+                             intImage)
 
             End If
 
@@ -340,7 +340,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
         dbCurrent = m_app.CurrentDb
 
         Dim x As Integer
-        Dim addLen As Integer
+        Dim intImage As Integer
         Dim LngQueryType As Long
         Dim strDescription As String
         Dim strFullName As String
@@ -368,25 +368,25 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     Select Case LngQueryType
                         Case 48
                             strType = "Abfrage: Aktualisierungsabfrage"
-                            addLen = 17
+                            intImage = 17
                         Case 64
                             strType = "Abfrage: Anfügeabfrage"
-                            addLen = 12
+                            intImage = 12
                         Case 16
                             strType = "Abfrage: Kreuztabellenabfrage"
-                            addLen = 13
+                            intImage = 13
                         Case 32
                             strType = "Abfrage: Löschabfrage"
-                            addLen = 14
+                            intImage = 14
                         Case 80
                             strType = "Abfrage: Tabellenerstellungsabfrage"
-                            addLen = 15
+                            intImage = 15
                         Case 128
                             strType = "Abfrage: Union-Abfrage"
-                            addLen = 16
+                            intImage = 16
                         Case Else
                             strType = "Abfrage: Auswahlabfrage"
-                            addLen = 11
+                            intImage = 11
                     End Select
 
                 Else
@@ -394,25 +394,25 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     Select Case LngQueryType
                         Case 48
                             strType = "Query: Update Query"
-                            addLen = 17
+                            intImage = 17
                         Case 64
                             strType = "Query: Append Query"
-                            addLen = 12
+                            intImage = 12
                         Case 16
                             strType = "Query: Crosstab Query"
-                            addLen = 13
+                            intImage = 13
                         Case 32
                             strType = "Query: Delete Query"
-                            addLen = 14
+                            intImage = 14
                         Case 80
                             strType = "Query: Make Table Query"
-                            addLen = 15
+                            intImage = 15
                         Case 128
                             strType = "Query: Union Query"
-                            addLen = 16
+                            intImage = 16
                         Case Else
                             strType = "Query: Select Query"
-                            addLen = 11
+                            intImage = 11
                     End Select
                 End If
 
@@ -437,7 +437,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                                            Format(dbCurrent.QueryDefs(x).DateCreated, "yyyy.MM.dd H:mm:ss"), _
                                               strType, _
                                                strDescription, _
-                                                addLen)
+                                                intImage)
                     Else
 
                         AddItemToList(strFullName, _
@@ -445,7 +445,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                                            Format(dbCurrent.QueryDefs(x).DateCreated, "yyyy/MM/dd H:mm:ss"), _
                                               strType, _
                                                strDescription, _
-                                                addLen)
+                                                intImage)
                     End If
 
                 End If
@@ -471,7 +471,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
         Dim strType As String
         Dim strFullName As String
         Dim strDescription As String
-        Dim addLen As Integer
+        Dim intImage As Integer
 
         If bolShowAccessItems = True Then
             If bolLanguage = True Then
@@ -516,7 +516,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
             Else
                 strType = "Table"
             End If
-            addLen = 2
+            intImage = 2
 
             If strFullName <> "" Then
                 AddItemToList(strFullName, _
@@ -524,7 +524,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
                           "", _
                            strType, _
                           strDescription, _
-                          addLen)
+                          intImage)
 
             End If
         Next
@@ -556,7 +556,7 @@ ERR_FillMakrosMdb: Select Case Err.Number
         End If
 
         Dim x As Integer
-        Dim addLen As Integer
+        Dim intImage As Integer
         Dim strType As String
         Dim strDescription As String
         Dim strFullName As String
@@ -578,19 +578,19 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 Select Case Microsoft.VisualBasic.Left(strType, 4)
                     Case ""
                         strType = "Tabelle"
-                        addLen = 2
+                        intImage = 2
                     Case ";DAT"
                         strType = "Tabelle: Access (verknüpft)"
-                        addLen = 3
+                        intImage = 3
                     Case "Exce"
                         strType = "Tabelle: Excel verknüpft"
-                        addLen = 4
+                        intImage = 4
                     Case "Text"
                         strType = "Tabelle: Text verknüpft"
-                        addLen = 0
+                        intImage = 0
                     Case Else
                         strType = "Tabelle: verknüpft(unbekannt)"
-                        addLen = 3
+                        intImage = 3
                 End Select
 
             Else
@@ -598,19 +598,19 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 Select Case Microsoft.VisualBasic.Left(strType, 4)
                     Case ""
                         strType = "Table"
-                        addLen = 2
+                        intImage = 2
                     Case ";DAT"
                         strType = "Table: Linked Access"
-                        addLen = 3
+                        intImage = 3
                     Case "Exce"
                         strType = "Table: Linked Excel"
-                        addLen = 4
+                        intImage = 4
                     Case "Text"
                         strType = "Table: Linked Text"
-                        addLen = 0
+                        intImage = 0
                     Case Else
                         strType = "Table: Linked (unknown)"
-                        addLen = 3
+                        intImage = 3
                 End Select
             End If
 
@@ -656,14 +656,14 @@ ERR_FillMakrosMdb: Select Case Err.Number
                                           Format(dbCurrent.TableDefs(x).DateCreated, "yyyy.MM.dd H:mm:ss"), _
                                              strType, _
                                               strDescription, _
-                                               addLen)
+                                               intImage)
                 Else
                     AddItemToList(strFullName, _
                                          Format(dbCurrent.TableDefs(x).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
                                           Format(dbCurrent.TableDefs(x).DateCreated, "yyyy/MM/dd H:mm:ss"), _
                                              strType, _
                                               strDescription, _
-                                               addLen)
+                                               intImage)
 
                 End If
 
