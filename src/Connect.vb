@@ -101,9 +101,7 @@ Public Class Connect
                     ' Kept so that OnBeginShutdown and FileValidator can close it.
                     frmSave = frm
                 Else
-                    Dim c2 As String
-                    c2 = strFrmCaption
-                    Dim win = FindWindow(Nothing, c2)
+                    Dim win = FindWindow(Nothing, strFrmCaption)
                     If win.ToInt32 <> 0 Then
                         ShowPreviousInstance(win)
                     Else
@@ -126,7 +124,7 @@ Public Class Connect
 #Region "IdtExtensibility2 Members"
 
     Public Function GetCustomUI(ByVal RibbonID As String) As String Implements Office.Core.IRibbonExtensibility.GetCustomUI
-        Dim strRet As String, strResource As String
+        Dim strResource As String
 
         Try
             'Get the current assembly and extract the UI resource
@@ -145,9 +143,7 @@ Public Class Connect
             strResource = "<customUI xmlns='http://schemas.microsoft.com/office/2006/01/customui'><ribbon startFromScratch='false'/></customUI>"
         End Try
 
-        strRet = strResource
-
-        Return strRet
+        Return strResource
     End Function
 
     ''' <summary>

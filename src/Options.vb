@@ -228,7 +228,6 @@ Public Class Options
         On Error Resume Next
         Dim ctr As Control
         Dim i As Integer = 0
-        Dim strName As String = ""
         For i = ArrLangOptionen.GetLowerBound(0) To ArrLangOptionen.GetUpperBound(0)
             If ArrLangOptionen(i).strObject = "Caption" Then
                 If bolLanguage Then
@@ -265,7 +264,6 @@ Public Class Options
 
     Public Function GetControlByName(ByVal Name As String) As Control
         Dim fld As Reflection.FieldInfo
-        Dim objActControl As Object
 
         ' A WithEvents member is stored in a field named with a leading underscore, so the lookup
         ' adds "_" to the name. IgnoreCase lets table names differ in case from the field names.
@@ -277,8 +275,7 @@ Public Class Options
         If fld Is Nothing Then
             Return Nothing
         Else
-            objActControl = fld.GetValue(Me)
-            Return CType(objActControl, Control)
+            Return CType(fld.GetValue(Me), Control)
         End If
     End Function
 

@@ -198,7 +198,6 @@ Partial Public Class frmDBWindow
 
     Private Sub DetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsToolStripMenuItem.Click
         strSelItem = ""
-        strSelItem = ""
         If bolDetails = True Then
             Button2.BackColor = System.Drawing.Color.Gold
             Button2.FlatAppearance.BorderSize = 1
@@ -308,9 +307,7 @@ Partial Public Class frmDBWindow
 
                         ' In an ADP, every query kind except stored procedures (3) starts the same
                         ' wizard. Only 3 has its own create command.
-                        Dim query As Integer = GetQueryArt(strSelItem)
-
-                        Select Case query
+                        Select Case GetQueryArt(strSelItem)
                             Case 1
                                 '  SELECT = 1
                                 .CommandBars.ExecuteMso("CreateQueryFromWizard")
@@ -362,9 +359,7 @@ Partial Public Class frmDBWindow
             Case 2 'Abfrage
                 If bolADP Then
 
-                    Dim query As Integer = GetQueryArt(strSelItem)
-
-                    Select Case query
+                    Select Case GetQueryArt(strSelItem)
 
                         Case 1
                             '  SELECT = 1
@@ -427,9 +422,7 @@ Partial Public Class frmDBWindow
                 Case 2 'Abfrage
                     If bolADP Then
 
-                        Dim query As Integer = GetQueryArt(strSelItem)
-
-                        Select Case query
+                        Select Case GetQueryArt(strSelItem)
 
                             Case 1
                                 '  SELECT = 1
@@ -568,13 +561,11 @@ Partial Public Class frmDBWindow
             ElseIf intObjSelect = 2 Then
 
                 If bolADP Then
-                    Dim query As Integer = GetQueryArt(strSelItem)
-
                     ' In an ADP, GetQueryArt decides the Access type. Codes 1, 2, 6 and any
                     ' unknown code are server views, 3 is a stored procedure, and 4 and 5 are
                     ' functions. DesignAccObject and OpenAccObject use the same mapping, so change
                     ' all three together.
-                    Select Case query
+                    Select Case GetQueryArt(strSelItem)
 
                         Case 1
                             '  SELECT = 1

@@ -214,7 +214,6 @@ Partial Public Class frmDBWindow
         Me.btnModules.FlatAppearance.BorderSize = 0
         Me.btnPages.FlatAppearance.BorderSize = 0
 
-        Dim strTemp As String = ""
         ' The list is emptied before each fill, so an enumeration that fails leaves it empty
         ' rather than showing the previous group.
         Me.ListView1.Items.Clear()
@@ -559,7 +558,6 @@ Partial Public Class frmDBWindow
 
         Dim strObjName As String
         Dim strDescription As String
-        Dim intObjCount As Integer
         Dim intDoc As Integer
 
         Dim objCon As DAO.Container
@@ -567,7 +565,6 @@ Partial Public Class frmDBWindow
 
         objDB = m_app.CurrentDb
         objCon = objDB.Containers(strContainer)
-        intObjCount = objCon.Documents.Count - 1
 
         For intDoc = 0 To objCon.Documents.Count - 1
 

@@ -482,13 +482,11 @@ ERR_FillMakrosMdb: Select Case Err.Number
             End If
         End If
 
-        Dim blSysTable As Object = bolShowSystemTables
-
         For Each acCurrent In m_app.CurrentData.AllTables
 
             ' When system tables are hidden, ADP system tables and dtproperties are dropped; the
             ' ~TMP filter applies only when system tables are shown.
-            If Not CBool(blSysTable) Then
+            If Not bolShowSystemTables Then
 
                 If IsADPSystemTable(acCurrent.FullName) = False Then
                     If acCurrent.FullName = "dtproperties" Then
