@@ -260,7 +260,7 @@ Err_CheckADP:
                                 Exit For
                             End If
                         Next
-                        intVersion = CInt(IIf(bolRowLimit, 10, 9))
+                        intVersion = If(bolRowLimit, 10, 9)
                     Case "09"
                         prp = db.Properties("Version")
                         strVersion = CStr(prp.Value)

@@ -44,7 +44,7 @@ Partial Public Class frmDBWindow
 		' only the rows already added.
 		On Error GoTo Err_LoadFrom
 
-		db = CType(m_app.CurrentDb, DAO.Database)
+		db = m_app.CurrentDb
 		objPrj = db.Containers("Modules")
 
 		Dim Anzahl As Integer = objPrj.Documents.Count - 1
@@ -107,7 +107,7 @@ Partial Public Class frmDBWindow
 
 			' ~TMP objects are stored as "" and skipped when rows are added.
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
@@ -122,14 +122,14 @@ Partial Public Class frmDBWindow
 
 				desc = CStr(objPrj.Documents(tbl(j, 0)).Properties("Description").Value)
 				If bolLanguage Then
-					AddItemToList(CStr(tbl(j, 0)), Format(objPrj.Documents(tbl(j, 0)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(tbl(j, 0), Format(objPrj.Documents(tbl(j, 0)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j, 0)).DateCreated, "yyyy.MM.dd H:mm:ss"), tbl(j, 1), desc, _
 										CInt(tbl(j, 2)))
 				Else
 					' In .NET format strings "/" becomes the current culture's date separator,
 					' while "." in the German pattern stays literal. H gives 24-hour time without
 					' a leading zero, e.g. 9:05:07.
-					AddItemToList(CStr(tbl(j, 0)), Format(objPrj.Documents(tbl(j, 0)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(tbl(j, 0), Format(objPrj.Documents(tbl(j, 0)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j, 0)).DateCreated, "yyyy/MM/dd H:mm:ss"), tbl(j, 1), desc, _
 										CInt(tbl(j, 2)))
 				End If
@@ -224,16 +224,16 @@ Err_LoadFrom:
 
 			End If
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
 			If name <> "" Then
 				If bolLanguage Then
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
 										art, desc, id)
 				Else
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
 										art, desc, id)
 				End If
 			End If
@@ -282,17 +282,17 @@ Err_LoadFrom:
 				desc = ""
 			End Try
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
 
 			If name <> "" Then
 				If bolLanguage Then
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
 										str, desc, index)
 				Else
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
 										str, desc, index)
 				End If
 			End If
@@ -337,12 +337,12 @@ Err_LoadFrom:
 
 		For Each doc In m_app.CurrentData.AllDatabaseDiagrams
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
 			If name <> "" Then
-				AddItemToList(CStr(name), "", "", str, "", index)
+				AddItemToList(name, "", "", str, "", index)
 			End If
 		Next
 
@@ -375,7 +375,7 @@ Err_LoadFrom:
 
 		On Error GoTo Err_LoadFrom
 
-		db = CType(m_app.CurrentDb, DAO.Database)
+		db = m_app.CurrentDb
 		objPrj = db.Containers("Forms")
 
 		' Sized from the DAO container while filled from AllForms, so both must hold the same
@@ -403,7 +403,7 @@ Err_LoadFrom:
 
 		For Each doc In m_app.CurrentProject.AllForms
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
@@ -421,10 +421,10 @@ Err_LoadFrom:
 				' Lookup by name requires every AllForms name to exist in the DAO Forms container.
 				desc = CStr(objPrj.Documents(tbl(j)).Properties("Description").Value)
 				If bolLanguage Then
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy.MM.dd H:mm:ss"), typ, desc, id)
 				Else
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy/MM/dd H:mm:ss"), typ, desc, id)
 				End If
 			End If
@@ -475,7 +475,7 @@ Err_LoadFrom:
 
 		On Error GoTo Err_LoadFrom
 
-		db = CType(m_app.CurrentDb, DAO.Database)
+		db = m_app.CurrentDb
 		objPrj = db.Containers("Reports")
 
 		' Sized from the DAO container while filled from AllReports, so the counts must match.
@@ -502,7 +502,7 @@ Err_LoadFrom:
 
 		For Each doc In m_app.CurrentProject.AllReports
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
@@ -517,10 +517,10 @@ Err_LoadFrom:
 
 				desc = CStr(objPrj.Documents(tbl(j)).Properties("Description").Value)
 				If bolLanguage Then
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy.MM.dd H:mm:ss"), typ, desc, id)
 				Else
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy/MM/dd H:mm:ss"), typ, desc, id)
 				End If
 			End If
@@ -583,17 +583,17 @@ Err_LoadFrom:
 				desc = ""
 			End Try
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
 
 			If name <> "" Then
 				If bolLanguage Then
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
 										str, desc, index)
 				Else
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
 										str, desc, index)
 				End If
 			End If
@@ -628,7 +628,7 @@ Err_LoadFrom:
 
 		On Error GoTo Err_LoadFrom
 
-		db = CType(m_app.CurrentDb, DAO.Database)
+		db = m_app.CurrentDb
 		objPrj = db.Containers("DataAccessPages")
 
 		' Sized from the DAO container while filled from AllDataAccessPages, so the counts must
@@ -647,7 +647,7 @@ Err_LoadFrom:
 
 		For Each doc In m_app.CurrentProject.AllDataAccessPages
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
@@ -662,10 +662,10 @@ Err_LoadFrom:
 
 				desc = CStr(objPrj.Documents(tbl(j)).Properties("Description").Value)
 				If bolLanguage Then
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy.MM.dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy.MM.dd H:mm:ss"), typ, desc, id)
 				Else
-					AddItemToList(CStr(tbl(j)), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(tbl(j), Format(objPrj.Documents(tbl(j)).LastUpdated, "yyyy/MM/dd H:mm:ss"), _
 										Format(objPrj.Documents(tbl(j)).DateCreated, "yyyy/MM/dd H:mm:ss"), typ, desc, id)
 				End If
 			End If
@@ -721,17 +721,17 @@ Err_LoadFrom:
 				desc = ""
 			End Try
 			If Microsoft.VisualBasic.Left(doc.Name, 4) <> "~TMP" Then
-				name = doc.Name.ToString
+				name = doc.Name
 			Else
 				name = ""
 			End If
 
 			If name <> "" Then
 				If bolLanguage Then
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy.MM.dd H:mm:ss"), Format(doc.DateCreated, "yyyy.MM.dd H:mm:ss"), _
 										str, desc, index)
 				Else
-					AddItemToList(CStr(name), Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
+					AddItemToList(name, Format(doc.DateModified, "yyyy/MM/dd H:mm:ss"), Format(doc.DateCreated, "yyyy/MM/dd H:mm:ss"), _
 										str, desc, index)
 				End If
 			End If
