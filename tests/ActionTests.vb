@@ -1,5 +1,6 @@
-' J6-J11, J13, J16: the selected object handed to Access, and the Options dialog; and the branches they rest on:
-' the group-to-object-type mapping, the project's query kinds, the create rows, delete only after Yes.
+' Open, design, new, delete, rename, the context menu and the Options dialog: the selected object handed
+' to Access; and the branches they rest on: the group-to-object-type mapping, the project's query kinds,
+' the create rows, delete only after Yes.
 Imports AccDBWindow2010
 
 Public Class ActionTests

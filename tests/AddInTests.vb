@@ -1,4 +1,4 @@
-' J1, J2, J14, J15: the add-in as the host loads it (Connect, the ribbon, the file watcher).
+' The add-in as the host loads it (Connect, the ribbon, the file watcher): loading, opening the window, another file, shutdown.
 Imports AccDBWindow2010
 
 Public Class AddInTests

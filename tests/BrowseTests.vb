@@ -1,4 +1,4 @@
-' J3, J4, J5, J12: the groups of the open file, the views of the list, sorting, refresh and the last group;
+' The groups of the open file, the views of the list, sorting, refresh and the last group;
 ' and the rules they rest on: type labels, the system-object filter, the title's file format, GetQueryArt.
 Imports AccDBWindow2010
 Imports Access = Microsoft.Office.Interop.Access
