@@ -366,22 +366,22 @@ ERR_FillMakrosMdb: Select Case Err.Number
                     ' The Type values are matched against the labels given here; any type not
                     ' listed, including an unreadable one, gets the select-query label.
                     Select Case LngQueryType
-                        Case 48
+                        Case DAO.QueryDefTypeEnum.dbQUpdate
                             strType = "Abfrage: Aktualisierungsabfrage"
                             intImage = 17
-                        Case 64
+                        Case DAO.QueryDefTypeEnum.dbQAppend
                             strType = "Abfrage: Anfügeabfrage"
                             intImage = 12
-                        Case 16
+                        Case DAO.QueryDefTypeEnum.dbQCrosstab
                             strType = "Abfrage: Kreuztabellenabfrage"
                             intImage = 13
-                        Case 32
+                        Case DAO.QueryDefTypeEnum.dbQDelete
                             strType = "Abfrage: Löschabfrage"
                             intImage = 14
-                        Case 80
+                        Case DAO.QueryDefTypeEnum.dbQMakeTable
                             strType = "Abfrage: Tabellenerstellungsabfrage"
                             intImage = 15
-                        Case 128
+                        Case DAO.QueryDefTypeEnum.dbQSetOperation
                             strType = "Abfrage: Union-Abfrage"
                             intImage = 16
                         Case Else
@@ -392,22 +392,22 @@ ERR_FillMakrosMdb: Select Case Err.Number
                 Else
 
                     Select Case LngQueryType
-                        Case 48
+                        Case DAO.QueryDefTypeEnum.dbQUpdate
                             strType = "Query: Update Query"
                             intImage = 17
-                        Case 64
+                        Case DAO.QueryDefTypeEnum.dbQAppend
                             strType = "Query: Append Query"
                             intImage = 12
-                        Case 16
+                        Case DAO.QueryDefTypeEnum.dbQCrosstab
                             strType = "Query: Crosstab Query"
                             intImage = 13
-                        Case 32
+                        Case DAO.QueryDefTypeEnum.dbQDelete
                             strType = "Query: Delete Query"
                             intImage = 14
-                        Case 80
+                        Case DAO.QueryDefTypeEnum.dbQMakeTable
                             strType = "Query: Make Table Query"
                             intImage = 15
-                        Case 128
+                        Case DAO.QueryDefTypeEnum.dbQSetOperation
                             strType = "Query: Union Query"
                             intImage = 16
                         Case Else

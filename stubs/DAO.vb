@@ -5,6 +5,16 @@ Imports Microsoft.Office.Interop.Access
 
 Namespace DAO
 
+    ''' <summary>A QueryDef's Type for the kinds of action query the add-in labels; a select query is 0.</summary>
+    Public Enum QueryDefTypeEnum
+        dbQCrosstab = 16
+        dbQDelete = 32
+        dbQUpdate = 48
+        dbQAppend = 64
+        dbQMakeTable = 80
+        dbQSetOperation = 128
+    End Enum
+
     Public Class Database
         Private ReadOnly app As Application
 
