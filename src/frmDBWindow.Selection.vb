@@ -7,7 +7,7 @@ Imports adodb
 Partial Public Class frmDBWindow
     Inherits System.Windows.Forms.Form
 
-    Private Sub ListView1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
         Dim nSelCount As Integer
         Dim nSelIndex As Integer
         Dim bCheck As Boolean = False
