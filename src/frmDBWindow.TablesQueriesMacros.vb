@@ -752,42 +752,6 @@ ERR_FillMakrosMdb: Select Case Err.Number
         End If
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
-        Dim strMsg As String
-        Dim strTitle As String
-
-        If strSelItem <> "" Then
-            If bolLanguage = True Then
-                ' Chr(34) puts double quotes around the object name in the prompt.
-                strMsg = "Wollen Sie " & Chr(34) & strSelItem & Chr(34) & " wirklich löschen?"
-                strTitle = "Löschen"
-            Else
-                strMsg = "Delete " & Chr(34) & strSelItem & Chr(34) & " ?"
-                strTitle = "Delete"
-            End If
-
-
-            If MsgBox(strMsg, vbYesNo + vbQuestion, strTitle) = vbYes Then
-                ' If DeleteObject throws, strSelItem keeps the name and the error is shown;
-                ' HandleSelectObject below runs whether or not the delete succeeded.
-                Try
-                    Dim intType As AcObjectType
-                    ' intObjSelect counts one above the AcObjectType value passed to DeleteObject,
-                    ' so 1 becomes 0 (acTable); the selection index and the enum must stay in step
-                    ' or the wrong kind of object is targeted.
-                    intType = intObjSelect - 1
-                    m_app.DoCmd.DeleteObject(intType, strSelItem)
-                    strSelItem = ""
-                Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Information)
-                End Try
-                HandleSelectObject()
-            End If
-
-        End If
-    End Sub
-
     ''' <summary>
     ''' The hover buttons show a one-pixel border while the mouse is over them and none after it
     ''' leaves.
